@@ -157,7 +157,7 @@ Public Class frmMain
                 If Not sAlbumID = "" Then
                     Dim x As WMPLib.IWMPPlaylist = MC.getByAttribute("AlbumID", sAlbumID)
                     If x.count > 0 Then
-                        cmbAlbums.Items.Add(x.Item(0).getItemInfo("Album") & " (" & x.Item(0).getItemInfo("AlbumArtist") & ")")
+                        cmbAlbums.Items.Add(x.Item(0).getItemInfo("Album") & " (" & x.Item(0).getItemInfo("WM/AlbumArtist") & ")")
                     Else
                         cmbAlbums.Items.Add(sAlbumID)
                     End If
