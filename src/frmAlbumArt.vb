@@ -64,6 +64,8 @@ Partial Public Class frmAlbumArt
             ' more than once. The last load wins.
             AddHandler MyWatcher.Changed, AddressOf FileMonitorFileAdded
 
+            ' Events arrive on this form's thread, where the picture box may be touched.
+            MyWatcher.SynchronizingObject = Me
             'EnableRaisingEvents = Start monitoring
             MyWatcher.EnableRaisingEvents = True
 
@@ -80,6 +82,7 @@ Partial Public Class frmAlbumArt
             AddHandler MyWatcher2.Created, AddressOf FileMonitorFileAdded
             AddHandler MyWatcher2.Changed, AddressOf FileMonitorFileAdded
 
+            MyWatcher2.SynchronizingObject = Me
             'EnableRaisingEvents = Start monitoring
             MyWatcher2.EnableRaisingEvents = True
 
