@@ -738,13 +738,13 @@ Public Class frmMain
 
 
         s = sPath
-        sPath = sPath.Replace("/", "-")
+        If IO.Path.DirectorySeparatorChar <> "/"c Then sPath = sPath.Replace("/", "-")
         sPath = sPath.Replace("""", "'")
         sPath = sPath.Replace("<", "-")
         sPath = sPath.Replace(">", "-")
         ' The search starts at position 3 so that a drive colon such as "D:" is kept.
         ' "D:\Music\Live: 1999\a.mp3" becomes "D:\Music\Live- 1999\a.mp3". Backslashes are kept as
-        ' separators, while "/" in names becomes "-".
+        ' separators, while "/" in names becomes "-" on Windows.
         If InStr(3, sPath, ":", CompareMethod.Text) <> 0 Then
             sPath = sPath.Substring(0, 2) & sPath.Substring(2).Replace(":", "-")
 
