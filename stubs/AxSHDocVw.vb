@@ -8,6 +8,10 @@ Namespace AxSHDocVw
 
         Public Property OcxState As System.Windows.Forms.AxHost.State
 
+        Public Sub New()
+            UseMnemonic = False
+        End Sub
+
         Public Sub Navigate(ByVal URL As String)
             Text = URL
         End Sub
