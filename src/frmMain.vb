@@ -931,7 +931,7 @@ Public Class frmMain
         Player.controls.next()
     End Sub
 
-    Private Sub lnkWebsite_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub lnkWebsite_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkWebsite.LinkClicked
         Process.Start("http://www.albenor.example")
     End Sub
 
