@@ -57,7 +57,8 @@ Namespace WMPLib
                 sFolder = sMusic
                 colItems = New List(Of Media)
                 If IO.Directory.Exists(sMusic) Then
-                    For Each sFile As String In IO.Directory.GetFiles(sMusic, "*", IO.SearchOption.AllDirectories)
+                    ' Added in path order, the order a scan of the folders finds them on Windows.
+                    For Each sFile As String In IO.Directory.GetFiles(sMusic, "*", IO.SearchOption.AllDirectories).OrderBy(Function(s) s, StringComparer.Ordinal)
                         Try
                             colItems.Add(New Media(sFile))
                         Catch ex As Exception
