@@ -628,7 +628,7 @@ Public Class frmMain
                                 If System.IO.Path.GetDirectoryName(sFile) <> System.IO.Path.GetDirectoryName(m.sourceURL) Then
                                     ' currentAlbumLocation becomes the new folder, which is where
                                     ' CopyAlbumArt writes afterwards.
-                                    currentAlbumLocation = System.IO.Path.GetDirectoryName(sFile)
+                                    currentAlbumLocation = System.IO.Path.GetDirectoryName(RemoveInvalidChars(sFile))
                                     ' The track is removed from the library before the move and
                                     ' re-added from its new path. m then refers to the new entry,
                                     ' so the tag writes below apply to the moved file.
@@ -683,7 +683,7 @@ Public Class frmMain
                         ' one is not moved.
                         If Not System.IO.File.Exists(sFile) Then
                             If System.IO.Path.GetDirectoryName(sFile) <> System.IO.Path.GetDirectoryName(sAlbumArt) Then
-                                currentAlbumLocation = System.IO.Path.GetDirectoryName(sFile)
+                                currentAlbumLocation = System.IO.Path.GetDirectoryName(RemoveInvalidChars(sFile))
                                 sFile = DoRelocate(sFile, sAlbumArt)
 
                             End If
