@@ -8,9 +8,12 @@ Public Class JobTests
         Mp3("Band/Good/02.mp3", "Two", "Band", "Good", "Band", 2)
         Mp3("Loose/a.mp3", "Alpha", "Other", "Loose", "", 1)
         Dim albums As String() = Nothing, count As String = Nothing, thanks As String = Nothing
+        Dim loaded As Integer
         Answer(Of frmMain)(Sub(f)
                                albums = f.cmbAlbums.Items.Cast(Of String).ToArray()
                                count = f.lblAlbumNum.Text
+                               loaded = iHowMany
+                               iHowMany += 1
                                f.mnuFileQuit.PerformClick()
                            End Sub, Function(f) f.lblProblems.Text.StartsWith("Click"))
         Answer(Of frmGoodbye)(Sub(f)
@@ -23,8 +26,9 @@ Public Class JobTests
 
         Assert.Equal({"Good (Band)", "Loose ()"}, albums)
         Assert.Equal("Albums: 2", count)
-        Assert.Contains("moved 7 tracks", thanks)
-        Assert.Equal("7", GetSetting("AlbumArtFix", "Settings", "Counter"))
+        Assert.Equal(7, loaded)
+        Assert.Contains("moved 8 tracks", thanks)
+        Assert.Equal("8", GetSetting("AlbumArtFix", "Settings", "Counter"))
         Assert.Equal(Music, GetSetting("AlbumArtFix", "Settings", "TargetLocation"))
     End Sub
 
@@ -44,6 +48,7 @@ Public Class JobTests
         Mp3("B/01.mp3", "One", "Band", "Bbb", "Band", 1)
         Jpeg(Path.Combine(Music, "B/Folder.jpg"), Color.Red)
         Mp3("C/01.mp3", "One", "Band", "Ccc", "", 1)
+        Mp3("D/01.mp3", "One", "Band", "Ddd", "", 1)
         Dim frm As frmMain = ShowMain()
 
         frm.btnNext.PerformClick()
