@@ -944,9 +944,8 @@ Public Class frmMain
     End Sub
 
     Private Sub lvPlayList1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lstTracks.DragEnter
-        ' A dragged ListViewItem arrives in the Serializable format, so only rows from a list view
-        ' are accepted.
-        If e.Data.GetDataPresent(DataFormats.Serializable) Then
+        ' Only rows from a list view are accepted.
+        If e.Data.GetDataPresent(GetType(ListViewItem)) Then
             e.Effect = DragDropEffects.Move
         Else
             e.Effect = DragDropEffects.None
