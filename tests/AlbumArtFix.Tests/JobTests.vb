@@ -73,8 +73,11 @@ Public Class JobTests
         ' Drag the last row onto the first.
         frm.lstTracks.Items(2).Selected = True
         Dim drop As Point = frm.lstTracks.PointToScreen(frm.lstTracks.Items(0).Bounds.Location + New Size(5, 3))
-        Dim data As New DataObject(frm.lstTracks.Items(2))
-        GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.lstTracks, {New DragEventArgs(data, 0, drop.X, drop.Y, DragDropEffects.Move, DragDropEffects.Move)})
+        Dim drag As New DragEventArgs(New DataObject(frm.lstTracks.Items(2)), 0, drop.X, drop.Y, DragDropEffects.Move, DragDropEffects.None)
+        For Each sEvent As String In {"OnDragEnter", "OnDragDrop"}
+            GetType(Control).GetMethod(sEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.lstTracks, {drag})
+        Next
+        Assert.Equal(DragDropEffects.Move, drag.Effect)
         Assert.Equal({"Gamma", "Alpha", "Beta"}, Rows(frm, 1))
 
         Answer(Of frmAlbumArt)(Sub(f)
