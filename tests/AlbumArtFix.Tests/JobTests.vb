@@ -65,9 +65,17 @@ Public Class JobTests
         Mp3("Loose/c.mp3", "Gamma", "Other", "Loose: Live?*", "", 4)
         sPreviousArtFile = Jpeg(Path.Combine(Root, "art.jpg"), Color.Blue)
         Dim frm As frmMain = ShowMain()
-        ' Cancel changes nothing.
-        Answer(Of frmAlbumArt)(Sub(f) f.btnCancel.PerformClick())
+        ' No to the other-disk warning keeps the dialog open; Cancel changes nothing.
+        Dim warned As Boolean
+        Answer(Of frmAlbumArt)(Sub(f)
+                                   f.txtLocation.Text = "elsewhere"
+                                   AnswerMsgBox(DialogResult.No)
+                                   f.btnOK.PerformClick()
+                                   warned = f.Visible
+                                   f.btnCancel.PerformClick()
+                               End Sub)
         frm.btnFix.PerformClick()
+        Assert.True(warned)
         Assert.True(File.Exists(a))
         Assert.Equal(0, iHowMany)
         ' Drag the last row onto the first.
