@@ -730,6 +730,9 @@ Public Class frmMain
             ' album 500 ms later.
             tShowMessage.Enabled = True
         End If
+        ' A dialog shown modally is not disposed when it closes; left to the finalizer, Mono
+        ' crashes laying out its owner at exit.
+        frm.Dispose()
     End Sub
     Private Function RemoveInvalidChars(ByVal sPath As String) As String
         Dim sFileNoExt As String
@@ -1067,7 +1070,7 @@ Public Class frmMain
         Dim frm As New frmGoodbye
         frm.Text = "About Album Art Fixer"
         frm.ShowDialog()
-
+        frm.Dispose()
     End Sub
 
     Private Sub mnuToolsOptions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuToolsOptions.Click
@@ -1120,6 +1123,7 @@ Public Class frmMain
 
             End With
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub lstTracks_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstTracks.SelectedIndexChanged
