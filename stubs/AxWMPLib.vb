@@ -3,11 +3,6 @@
 Namespace AxWMPLib
 
     Public Class _WMPOCXEvents_CurrentItemChangeEvent
-        Public pdispMedia As Object
-
-        Public Sub New(ByVal pdispMedia As Object)
-            Me.pdispMedia = pdispMedia
-        End Sub
     End Class
 
     Public Class AxWindowsMediaPlayer
@@ -53,7 +48,7 @@ Namespace AxWMPLib
 
         Private Sub oPlayer_PlayChange(ByVal bItemChanged As Boolean) Handles oPlayer.PlayChange
             Text = If(oPlayer.playing, Ctlcontrols.currentItem.getItemInfo("Title"), "")
-            If bItemChanged Then RaiseEvent CurrentItemChange(Me, New _WMPOCXEvents_CurrentItemChangeEvent(Ctlcontrols.currentItem))
+            If bItemChanged Then RaiseEvent CurrentItemChange(Me, New _WMPOCXEvents_CurrentItemChangeEvent)
         End Sub
     End Class
 

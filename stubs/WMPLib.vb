@@ -243,7 +243,7 @@ Namespace WMPLib
         Implements WindowsMediaPlayer
 
         Private ReadOnly oControls As New Controls(Me)
-        Public Property currentPlaylist As IWMPPlaylist = New Playlist(New IWMPMedia() {})
+        Friend Property currentPlaylist As IWMPPlaylist = New Playlist(New IWMPMedia() {})
         Friend Property playing As Boolean
         ''' <summary>Raised when playback starts, stops or moves to another item.</summary>
         Friend Event PlayChange(ByVal bItemChanged As Boolean)
