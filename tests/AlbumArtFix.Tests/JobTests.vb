@@ -207,4 +207,18 @@ Public Class JobTests
 
         Assert.Contains("edited and/or moved 5 tracks", text)
     End Sub
+
+    <Fact>
+    Public Sub GoodbyeStartWmpStartsTheMediaPlayer()
+        Dim err As Exception = New Exception("Start WMP was not clicked")
+        Answer(Of frmGoodbye)(Sub(f)
+                                  err = Record.Exception(Sub() f.btnWMP.PerformClick())
+                                  f.Button1.PerformClick()
+                              End Sub)
+        Using frm As New frmGoodbye()
+            frm.ShowDialog()
+        End Using
+
+        Assert.Null(err)
+    End Sub
 End Class
