@@ -44,6 +44,8 @@ Public Class frmMain
         lblProblems.ForeColor = Color.Green
 
         AddHandler tShowMessage.Elapsed, AddressOf RefreshInfo
+        ' The re-read after a fix runs on this form's thread, where its controls may be touched.
+        tShowMessage.SynchronizingObject = Me
         Try
             WMP.currentPlaylist.clear()
             WMP.currentPlaylist = WMP.mediaCollection.getByAttribute("AlbumID", currentAlbumID)

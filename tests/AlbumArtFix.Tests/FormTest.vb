@@ -16,6 +16,8 @@ Public MustInherit Class FormTest
             ' Mono reads My Music, Desktop and My Pictures from these at every call.
             Environment.SetEnvironmentVariable("XDG_" & sName.ToUpper & "_DIR", Path.Combine(Root, sName))
         Next
+        ' A control touched from a thread other than its own throws, so such a fault shows.
+        Control.CheckForIllegalCrossThreadCalls = True
         bBuiltInBrowswer = True
         sdefaultLocation = Target
         bCheckWrongAlbumArtist = True
