@@ -26,7 +26,7 @@ Partial Public Class frmAlbumArt
                 picAlbum.Image = GetBitMap(odlg.FileName)
                 Me.picAlbum.Tag = odlg.FileName
             Catch ex As Exception
-                MsgBox(ex.GetBaseException, MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, "Error reading file")
+                MsgBox(ex.GetBaseException.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, "Error reading file")
             End Try
         End If
     End Sub
@@ -106,9 +106,9 @@ Partial Public Class frmAlbumArt
         If strIEName5 <> "" And strIEURL5 <> "" Then
             Me.cmbIESearches.Items.Add(strIEName5)
         End If
-        ' Needs at least one search with both a name and a URL. With an empty list, setting index
-        ' 0 throws.
-        Me.cmbIESearches.SelectedIndex = 0
+        ' With no search that has both a name and a URL, the list stays empty and nothing is
+        ' selected.
+        If Me.cmbIESearches.Items.Count > 0 Then Me.cmbIESearches.SelectedIndex = 0
 
 
         Me.AcceptButton = Me.btnOK
@@ -126,9 +126,9 @@ Partial Public Class frmAlbumArt
         bLoadSuccessful = False
 
         Dim sFile As String = e.FullPath
-        ' Any path containing ".jpg" passes, not only ones ending in it, so a file like
-        ' "x.jpg.tmp" is also tried.
-        If InStr(sFile, ".jpg") > 0 Then
+        ' Any path containing ".jpg" in any case passes, not only ones ending in it, so a file
+        ' like "x.jpg.tmp" is also tried.
+        If InStr(sFile, ".jpg", CompareMethod.Text) > 0 Then
             Application.DoEvents()
             Application.DoEvents()
             Application.DoEvents()
@@ -247,6 +247,9 @@ Partial Public Class frmAlbumArt
             Case 4
                 sURL = strIEURL5
 
+            Case Else
+                ' No search is set up, so there is nothing to search with.
+                Exit Sub
         End Select
 
         ' Cut from first ( and do not include it and what follows
@@ -275,8 +278,8 @@ Partial Public Class frmAlbumArt
         sSearch = (sSearch & " ") & IIf(Me.txtAlbumArtist.Text = "Various Artists", "", Me.txtAlbumArtist.Text)
 
         Dim sNew As String
-        ' The search text goes into the URL as typed, spaces and all.
-        sNew = sURL.Replace("%SEARCHTEXT%", sSearch)
+        ' The search text goes into the URL escaped, so "&" or "#" in a name stays in the search.
+        sNew = sURL.Replace("%SEARCHTEXT%", Uri.EscapeDataString(sSearch))
 
         If bBuiltInBrowswer = True Then
             Me.IE.Navigate(sNew)

@@ -172,7 +172,15 @@ Public Class JobTests
                                End Sub)
         frm.btnFix.PerformClick()
 
-        Assert.Equal({"http://images.google.com/images?q=Best Band&as_filetype=jpg", "http://images.google.com/images?q=Best &as_filetype=jpg"}, urls)
+        Assert.Equal({"http://images.google.com/images?q=Best%20Band&as_filetype=jpg", "http://images.google.com/images?q=Best%20&as_filetype=jpg"}, urls)
+        ' With no search set up, the dialog still opens and searches for nothing.
+        strIEName1 = ""
+        Answer(Of frmAlbumArt)(Sub(f)
+                                   urls.Add(f.cmbIESearches.Items.Count & f.IE.Text)
+                                   f.btnCancel.PerformClick()
+                               End Sub)
+        frm.btnFix.PerformClick()
+        Assert.Equal("0", urls(2))
     End Sub
 
     <Fact>
@@ -180,8 +188,18 @@ Public Class JobTests
         Mp3("Band/01.mp3", "One", "Band", "Good", "Band", 1)
         Dim frm As frmMain = ShowMain()
         Dim sArt As String = Path.Combine(Desktop, "cover.jpg")
+        Dim sBad As String = Path.Combine(Root, "bad.jpg")
+        File.WriteAllText(sBad, "no picture")
         Dim chosen As Object = Nothing
+        Dim browseError As Exception = New Exception("Browse was not clicked")
         Answer(Of frmAlbumArt)(Sub(f)
+                                   ' Browsing to a file that is no picture shows its error.
+                                   Answer(Of Form)(Sub(d)
+                                                       d.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = sBad
+                                                       d.Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+                                                   End Sub, Function(d) TypeOf d IsNot frmAlbumArt AndAlso d.Text = "Open")
+                                   AnswerMsgBox(DialogResult.OK)
+                                   browseError = Record.Exception(Sub() f.btnBrowse.PerformClick())
                                    Jpeg(sArt, Color.Green)
                                    WaitFor(Function() sArt.Equals(f.picAlbum.Tag))
                                    chosen = f.picAlbum.Tag
@@ -189,6 +207,7 @@ Public Class JobTests
                                End Sub)
         frm.btnFix.PerformClick()
 
+        Assert.Null(browseError)
         Assert.Equal(sArt, chosen)
         Assert.Equal(sArt, sPreviousArtFile)
     End Sub
