@@ -638,7 +638,9 @@ Public Class frmMain
                                     sFile = RemoveInvalidChars(sFile)
                                     sFile = DoRelocate(sFile, m.sourceURL)
 
-                                    m = WMP.mediaCollection.add(sFile)
+                                    ' A failed move leaves the file where it was, so it goes back in
+                                    ' from there.
+                                    m = WMP.mediaCollection.add(If(sFile, m.sourceURL))
                                 End If
                             Catch exl As Exception
                                 MsgBox(exl.Message)
@@ -921,8 +923,11 @@ Public Class frmMain
         Dim felix As String
         Dim clicked As ListViewItem = lstTracks.SelectedItems.Item(0)
         Try
-            ' The row index is used as the player playlist index, which assumes the list and the
-            ' loaded playlist are in the same order.
+            ' The player's playlist is not in the list's order, so the clicked row's file is looked
+            ' up in it.
+            For j As Integer = 0 To WMP.currentPlaylist.count - 1
+                If WMP.currentPlaylist.Item(j).sourceURL = clicked.Tag Then pollen = j
+            Next
             WMP.Ctlcontrols.playItem(WMP.currentPlaylist.Item(pollen))
             Application.DoEvents()
         Catch ex As Exception
@@ -1017,6 +1022,9 @@ Public Class frmMain
         Dim felix As String
         Dim clicked As ListViewItem = lstTracks.SelectedItems.Item(0)
         Try
+            For j As Integer = 0 To WMP.currentPlaylist.count - 1
+                If WMP.currentPlaylist.Item(j).sourceURL = clicked.Tag Then pollen = j
+            Next
             WMP.Ctlcontrols.playItem(WMP.currentPlaylist.Item(pollen))
             Application.DoEvents()
         Catch ex As Exception
@@ -1032,19 +1040,19 @@ Public Class frmMain
             Try
 
                 ' This permanently deletes the file from disk as well as removing it from the
-                ' library. Rows whose file is already missing stay, and any error ends the loop
-                ' silently.
+                ' library. Rows whose file is already missing stay. A file that can't be deleted
+                ' stays in the library, and the error is shown and ends the loop.
                 For Each i As ListViewItem In lstTracks.SelectedItems
                     sfile = CType("""" & i.Tag & """", String)
                     msong = Player.newMedia(CStr(i.Tag))
                     If IO.File.Exists(msong.sourceURL) Then
-                        Player.mediaCollection.remove(msong, False)
                         IO.File.Delete(msong.sourceURL)
+                        Player.mediaCollection.remove(msong, False)
                         i.Remove()
                     End If
                 Next
             Catch ex As Exception
-
+                MsgBox(ex.Message)
             End Try
         End If
 
@@ -1110,7 +1118,8 @@ Public Class frmMain
                 ' number checks.
                 bcheckNoTrackNum = .chkTrackNumbers.Checked
                 bCheckFalseTrackNum = .chkTrackNumbers.Checked
-                iGenericValue = CLng(.txtGenericFileSize.Text)
+                ' A size that is not a number keeps the one set before.
+                If IsNumeric(.txtGenericFileSize.Text) Then iGenericValue = CLng(.txtGenericFileSize.Text)
                 sdefaultLocation = .txtLocation.Text
                 strIEName1 = .txtIEName1.Text
                 strIEName2 = .txtIEName2.Text

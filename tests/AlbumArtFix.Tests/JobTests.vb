@@ -106,9 +106,38 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub FixKeepsATrackThatCannotBeMovedInTheLibrary()
+        Dim a As String = Mp3("Loose/a.mp3", "Alpha", "Other", "Loose", "", 1)
+        ' A folder where the file would go makes the move fail.
+        Directory.CreateDirectory(Path.Combine(Target, "Other", "Loose", "a.mp3"))
+        Dim frm As frmMain = ShowMain()
+        Dim messages As Integer
+        Using tmr As New Timer With {.Interval = 50, .Enabled = True}
+            AddHandler tmr.Tick, Sub()
+                                     For Each f As Form In Application.OpenForms
+                                         If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                                             messages += 1
+                                             f.DialogResult = DialogResult.OK
+                                             Exit For
+                                         End If
+                                     Next
+                                 End Sub
+            Answer(Of frmAlbumArt)(Sub(f) f.btnOK.PerformClick())
+            frm.btnFix.PerformClick()
+            WaitFor(Function() frm.lblProblems.Text = "This album contains no Album Art." & vbCrLf)
+        End Using
+
+        Assert.Equal(1, messages)
+        Assert.True(File.Exists(a))
+        Assert.Equal({"Alpha"}, Rows(frm, 1))
+        Assert.Equal(1, frm.MC.getByAttribute("AlbumID", "LooseOther").count)
+    End Sub
+
+    <Fact>
     Public Sub PlayHighlightsThePlayingRow()
-        Mp3("Band/01.mp3", "One", "Band", "Good", "Band", 1)
-        Mp3("Band/02.mp3", "Two", "Band", "Good", "Band", 2)
+        ' The library lists 01.mp3 first, the track list "One" first.
+        Mp3("Band/02.mp3", "One", "Band", "Good", "Band", 1)
+        Mp3("Band/01.mp3", "Two", "Band", "Good", "Band", 2)
         Dim frm As frmMain = ShowMain()
 
         frm.lstTracks.Items(1).Selected = True
@@ -116,6 +145,10 @@ Public Class JobTests
 
         Assert.Equal(Color.Lime, frm.lstTracks.Items(1).ForeColor)
         Assert.Equal(SystemColors.WindowText, frm.lstTracks.Items(0).ForeColor)
+        frm.lstTracks.Items(1).Selected = False
+        frm.lstTracks.Items(0).Selected = True
+        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.lstTracks, {EventArgs.Empty})
+        Assert.Equal(Color.Lime, frm.lstTracks.Items(0).ForeColor)
     End Sub
 
     <Fact>
@@ -156,6 +189,16 @@ Public Class JobTests
                               End Sub)
         frm.mnuToolsOptions.PerformClick()
         Assert.Equal(1234L, iGenericValue)
+
+        ' An empty size keeps the old one, and the values after it are kept.
+        Answer(Of frmOptions)(Sub(f)
+                                  f.txtGenericFileSize.Text = ""
+                                  f.txtIEName3.Text = "Other"
+                                  f.btnOK.PerformClick()
+                              End Sub)
+        frm.mnuToolsOptions.PerformClick()
+        Assert.Equal(1234L, iGenericValue)
+        Assert.Equal("Other", strIEName3)
     End Sub
 
     <Fact>
