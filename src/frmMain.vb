@@ -919,16 +919,15 @@ Public Class frmMain
     End Sub
 
     Private Sub lstTracks_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstTracks.DoubleClick
-        Dim pollen As Integer = Me.lstTracks.SelectedItems.Item(0).Index
-        Dim felix As String
+        Dim iPlayIndex As Integer = Me.lstTracks.SelectedItems.Item(0).Index
         Dim clicked As ListViewItem = lstTracks.SelectedItems.Item(0)
         Try
             ' The player's playlist is not in the list's order, so the clicked row's file is looked
             ' up in it.
             For j As Integer = 0 To WMP.currentPlaylist.count - 1
-                If WMP.currentPlaylist.Item(j).sourceURL = clicked.Tag Then pollen = j
+                If WMP.currentPlaylist.Item(j).sourceURL = clicked.Tag Then iPlayIndex = j
             Next
-            WMP.Ctlcontrols.playItem(WMP.currentPlaylist.Item(pollen))
+            WMP.Ctlcontrols.playItem(WMP.currentPlaylist.Item(iPlayIndex))
             Application.DoEvents()
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -1018,14 +1017,13 @@ Public Class frmMain
 
     Private Sub mnuTrackListPlayinWMP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTrackListPlayinWMP.Click
         If lstTracks.SelectedItems.Count = 0 Then Exit Sub
-        Dim pollen As Integer = Me.lstTracks.SelectedItems.Item(0).Index
-        Dim felix As String
+        Dim iPlayIndex As Integer = Me.lstTracks.SelectedItems.Item(0).Index
         Dim clicked As ListViewItem = lstTracks.SelectedItems.Item(0)
         Try
             For j As Integer = 0 To WMP.currentPlaylist.count - 1
-                If WMP.currentPlaylist.Item(j).sourceURL = clicked.Tag Then pollen = j
+                If WMP.currentPlaylist.Item(j).sourceURL = clicked.Tag Then iPlayIndex = j
             Next
-            WMP.Ctlcontrols.playItem(WMP.currentPlaylist.Item(pollen))
+            WMP.Ctlcontrols.playItem(WMP.currentPlaylist.Item(iPlayIndex))
             Application.DoEvents()
         Catch ex As Exception
             MsgBox(ex.Message)
