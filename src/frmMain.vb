@@ -948,11 +948,11 @@ Public Class frmMain
         Process.Start("https://www.paypal.com/xclick/business=donations%40avsoft.example&item_name=AV+Album+Art+Fixer&no_shipping=0&no_note=1&tax=0&currency_code=EUR")
     End Sub
 
-    Private Sub lvPlayList1_ItemDrag(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemDragEventArgs) Handles lstTracks.ItemDrag
+    Private Sub lstTracks_ItemDrag(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemDragEventArgs) Handles lstTracks.ItemDrag
         lstTracks.DoDragDrop(e.Item, DragDropEffects.Move)
     End Sub
 
-    Private Sub lvPlayList1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lstTracks.DragEnter
+    Private Sub lstTracks_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lstTracks.DragEnter
         ' Only rows from a list view are accepted.
         If e.Data.GetDataPresent(GetType(ListViewItem)) Then
             e.Effect = DragDropEffects.Move
@@ -961,7 +961,7 @@ Public Class frmMain
         End If
     End Sub
 
-    Private Sub lvPlayList1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lstTracks.DragDrop
+    Private Sub lstTracks_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lstTracks.DragDrop
         Dim InsertionIndex As Integer = 0
 
         Try
