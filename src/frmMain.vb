@@ -182,11 +182,10 @@ Public Class frmMain
     Public Sub FindTracks(ByVal strAlbumName As String)
         Dim intArtistPos As Integer
         Console.WriteLine(strAlbumName)
-        Dim x, y As String
-        Dim i, j, k, l As Short
+        Dim firstArtist As String
+        Dim l As Short
         Dim item As ListViewItem
         Dim m1 As WMPLib.IWMPMedia
-        Dim print As String
         Dim curArtist As String
         Dim songCount As Integer
         Dim pl As WMPLib.IWMPPlaylist
@@ -206,18 +205,18 @@ Public Class frmMain
         ' currentAlbumID keeps its previous value.
         intArtistPos = InStrRev(strAlbumName, "(")
         If intArtistPos > 0 Then
-            Dim sID, sTitle As String
+            Dim sArtist, sTitle As String
 
             ' The combo text is "Album (AlbumArtist)" as built in CheckAlbums, and the key is
             ' title and artist joined with no separator. For "Blue Train (Some Band)", "(" is at
             ' 1-based position 12 and the length is 22. Substring(12, 9) gives "Some Band",
             ' Substring(0, 11) trims to "Blue Train", and the key is "Blue TrainSome Band". The
             ' last character is assumed to be ")".
-            sID = strAlbumName.Substring(intArtistPos, strAlbumName.Length - intArtistPos - 1).Trim
+            sArtist = strAlbumName.Substring(intArtistPos, strAlbumName.Length - intArtistPos - 1).Trim
             sTitle = strAlbumName.Substring(0, intArtistPos - 1).Trim
-            currentAlbumID = sTitle & sID
+            currentAlbumID = sTitle & sArtist
             currentAlbumTitle = sTitle
-            pl = MC.getByAttribute("AlbumID", sTitle & sID)
+            pl = MC.getByAttribute("AlbumID", sTitle & sArtist)
         Else
             pl = MC.getByAttribute("Album", strAlbumName)
         End If
@@ -249,11 +248,11 @@ Public Class frmMain
                         picAlbum.Image = GetBitMap(strArt)
                         picAlbum.Show()
                         Application.DoEvents()
-                        Dim test As New IO.FileInfo(strArt)
+                        Dim artFile As New IO.FileInfo(strArt)
                         ' Art counts as generic when its file size in bytes equals the size set in
                         ' Options. This also applies to the AlbumCover.jpg fallback from
                         ' GetAlbumArt.
-                        If test.Length = iGenericValue Then
+                        If artFile.Length = iGenericValue Then
                             bSuspiciousAlbumArt = True
                         End If
                         currentGUID = m1.getItemInfo("WM/WMCollectionID")
@@ -267,7 +266,7 @@ Public Class frmMain
 
                 curArtist = m1.getItemInfo("Artist")
                 If l = 0 Then
-                    x = curArtist
+                    firstArtist = curArtist
                     lblAlbumArtist.Text = m1.getItemInfo("WM/AlbumArtist")
 
                     currentAlbumArtist = lblAlbumArtist.Text
@@ -286,7 +285,7 @@ Public Class frmMain
                 ' Artists are compared to the first track's artist, ignoring case. An album artist
                 ' of "Various Artists" never flags, and "Original Soundtrack" is accepted as it
                 ' stands.
-                If Not curArtist.ToLower = x.ToLower And Not lblAlbumArtist.Text = "Various Artists" Then
+                If Not curArtist.ToLower = firstArtist.ToLower And Not lblAlbumArtist.Text = "Various Artists" Then
                     If lblAlbumArtist.Text = "Original Soundtrack" Then
                         bWrongAlbumArtist = False
                         currentAlbumArtist = "Original Soundtrack"
@@ -350,7 +349,7 @@ Public Class frmMain
             End If
             If bNoAlbumArtist Then
                 lblProblems.Text &= "This album contains no Album Artist." & vbCrLf
-                currentAlbumArtist = x
+                currentAlbumArtist = firstArtist
                 If bCheckNoAlbumArtist = True Then
                     bCheck = True
                 End If
