@@ -519,7 +519,6 @@ Public Class frmMain
         Dim iTrackNum As Integer = 0
         Dim sAlbumArt As String
         Dim sGUID As String
-        Dim sNewGUID As String = "{" & Guid.NewGuid().ToString & "}"
 
 
         Me.Cursor = Cursors.AppStarting
@@ -572,8 +571,7 @@ Public Class frmMain
         Me.Cursor = Cursors.Default
 
         frm.AcceptButton = frm.btnOK
-        Dim dialogRes As DialogResult
-        dialogRes = frm.ShowDialog
+        frm.ShowDialog()
         ' The dialog reports confirmation through btnOK.Tag = "OK", not through its DialogResult.
         If frm.btnOK.Tag = "OK" Then
             ' Playback is stopped first because this album's tracks are loaded in the player and
@@ -656,7 +654,7 @@ Public Class frmMain
                             End If
                             If frm.chkNewGUID.Checked Then
 
-                                m.setItemInfo("RequestState", CInt(3))
+                                m.setItemInfo("RequestState", 3)
 
                             End If
                             If frm.chkFixTrackNums.Checked Then
@@ -673,7 +671,7 @@ Public Class frmMain
                 End Try
 
             Next
-            If frm.chkFixLocation.Checked Or frm.chkFixLocation.Checked Then
+            If frm.chkFixLocation.Checked Then
                 If System.IO.File.Exists(sAlbumArt) Then
                     'Correct location
                     Try
@@ -738,8 +736,6 @@ Public Class frmMain
         frm.Dispose()
     End Sub
     Private Function RemoveInvalidChars(ByVal sPath As String) As String
-        Dim sFileNoExt As String
-
         Dim s As String
 
 
@@ -807,7 +803,6 @@ Public Class frmMain
         picAlbum.Refresh()
 
         Try
-            Dim sFile As String
             ' When Folder.jpg already exists, the user is asked before it is replaced, unless the
             ' current art was judged generic, in which case it is replaced without asking.
             If System.IO.File.Exists(System.IO.Path.Combine(currentAlbumLocation, "Folder.jpg")) Then
@@ -1031,7 +1026,6 @@ Public Class frmMain
 
     Private Sub mnuTrackListDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTrackListDelete.Click
 
-        Dim sfile As String
         Dim msong As WMPLib.IWMPMedia
         If lstTracks.SelectedItems.Count > 0 Then
             Try
@@ -1040,7 +1034,6 @@ Public Class frmMain
                 ' library. Rows whose file is already missing stay. A file that can't be deleted
                 ' stays in the library, and the error is shown and ends the loop.
                 For Each i As ListViewItem In lstTracks.SelectedItems
-                    sfile = CType("""" & i.Tag & """", String)
                     msong = Player.newMedia(CStr(i.Tag))
                     If IO.File.Exists(msong.sourceURL) Then
                         IO.File.Delete(msong.sourceURL)
