@@ -83,19 +83,19 @@ Friend Module Main
         bcheckWrongAlbumLocation = CBool(GetSetting("AlbumArtFix", "Settings", "checkWrongAlbumLocation", CStr(True)))
         iGenericValue = CLng(GetSetting("AlbumArtFix", "Settings", "GenericAlbumArtFileSize", CStr(19460)))
 
-        strIEName1 = CStr(GetSetting("AlbumArtFix", "Settings", "InternetSearchName1", "Google"))
-        strIEName2 = CStr(GetSetting("AlbumArtFix", "Settings", "InternetSearchName2", "WalMart"))
-        strIEName3 = CStr(GetSetting("AlbumArtFix", "Settings", "InternetSearchName3", "CoverTarget"))
+        strIEName1 = GetSetting("AlbumArtFix", "Settings", "InternetSearchName1", "Google")
+        strIEName2 = GetSetting("AlbumArtFix", "Settings", "InternetSearchName2", "WalMart")
+        strIEName3 = GetSetting("AlbumArtFix", "Settings", "InternetSearchName3", "CoverTarget")
         ' Search slots 4 and 5 default to an empty name and URL, and those empty values are saved
         ' back as they are.
-        strIEName4 = CStr(GetSetting("AlbumArtFix", "Settings", "InternetSearchName4", ""))
-        strIEName5 = CStr(GetSetting("AlbumArtFix", "Settings", "InternetSearchName5", ""))
+        strIEName4 = GetSetting("AlbumArtFix", "Settings", "InternetSearchName4", "")
+        strIEName5 = GetSetting("AlbumArtFix", "Settings", "InternetSearchName5", "")
 
-        strIEURL1 = CStr(GetSetting("AlbumArtFix", "Settings", "InternetSearchURL1", "http://images.google.com/images?q=%SEARCHTEXT%&as_filetype=jpg"))
-        strIEURL2 = CStr(GetSetting("AlbumArtFix", "Settings", "InternetSearchURL2", "http://www.walmart.com/catalog/search-ng.gsp?search_constraint=4104&search_query=%SEARCHTEXT%&ics=20&ico=0"))
-        strIEURL3 = CStr(GetSetting("AlbumArtFix", "Settings", "InternetSearchURL3", "http://covertarget.com/search.php?search=%SEARCHTEXT%&cat=1"))
-        strIEURL4 = CStr(GetSetting("AlbumArtFix", "Settings", "InternetSearchURL4", ""))
-        strIEURL5 = CStr(GetSetting("AlbumArtFix", "Settings", "InternetSearchURL5", ""))
+        strIEURL1 = GetSetting("AlbumArtFix", "Settings", "InternetSearchURL1", "http://images.google.com/images?q=%SEARCHTEXT%&as_filetype=jpg")
+        strIEURL2 = GetSetting("AlbumArtFix", "Settings", "InternetSearchURL2", "http://www.walmart.com/catalog/search-ng.gsp?search_constraint=4104&search_query=%SEARCHTEXT%&ics=20&ico=0")
+        strIEURL3 = GetSetting("AlbumArtFix", "Settings", "InternetSearchURL3", "http://covertarget.com/search.php?search=%SEARCHTEXT%&cat=1")
+        strIEURL4 = GetSetting("AlbumArtFix", "Settings", "InternetSearchURL4", "")
+        strIEURL5 = GetSetting("AlbumArtFix", "Settings", "InternetSearchURL5", "")
 
         iHowMany = CInt(GetSetting("AlbumArtFix", "Settings", "Counter", CStr(0)))
 
@@ -106,7 +106,7 @@ Friend Module Main
 
         ' Settings are saved only on a normal exit. An unhandled exception in either form skips
         ' this, and every change from that session is lost.
-        SaveSetting("AlbumArtFix", "Settings", "TargetLocation", CStr(sdefaultLocation))
+        SaveSetting("AlbumArtFix", "Settings", "TargetLocation", sdefaultLocation)
 
         SaveSetting("AlbumArtFix", "Settings", "CheckWrongAlbumArtist", CStr(bCheckWrongAlbumArtist))
         SaveSetting("AlbumArtFix", "Settings", "CheckNoAlbumArtist", CStr(bCheckNoAlbumArtist))
