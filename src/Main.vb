@@ -22,7 +22,7 @@ Friend Module Main
     Public bShowStopper As Boolean
     Public bNoTrackNum As Boolean
     Public bFalseTrackOrder As Boolean
-    Public bBuiltInBrowswer As Boolean
+    Public bBuiltInBrowser As Boolean
     Public currentAlbumID As String
     Public bCheckWrongAlbumArtist As Boolean
     Public bCheckNoAlbumArtist As Boolean
@@ -68,7 +68,7 @@ Friend Module Main
 
         ' CBool, CLng and CInt throw if a stored registry value is not parseable, for example a
         ' hand-edited "yes", so one bad value stops startup.
-        bBuiltInBrowswer = CBool(GetSetting("AlbumArtFix", "Settings", "UseBuiltInBrowser", CStr(True)))
+        bBuiltInBrowser = CBool(GetSetting("AlbumArtFix", "Settings", "UseBuiltInBrowser", CStr(True)))
 
         sdefaultLocation = GetSetting("AlbumArtFix", "Settings", "TargetLocation", System.Environment.GetFolderPath(Environment.SpecialFolder.MyMusic))
 
@@ -131,7 +131,7 @@ Friend Module Main
         SaveSetting("AlbumArtFix", "Settings", "InternetSearchURL4", strIEURL4)
         SaveSetting("AlbumArtFix", "Settings", "InternetSearchURL5", strIEURL5)
 
-        SaveSetting("AlbumArtFix", "Settings", "UseBuiltInBrowser", CStr(bBuiltInBrowswer))
+        SaveSetting("AlbumArtFix", "Settings", "UseBuiltInBrowser", CStr(bBuiltInBrowser))
 
     End Sub
 

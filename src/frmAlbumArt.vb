@@ -281,7 +281,7 @@ Partial Public Class frmAlbumArt
         ' The search text goes into the URL escaped, so "&" or "#" in a name stays in the search.
         sNew = sURL.Replace("%SEARCHTEXT%", Uri.EscapeDataString(sSearch))
 
-        If bBuiltInBrowswer = True Then
+        If bBuiltInBrowser = True Then
             Me.IE.Navigate(sNew)
         Else
             Dim objProcess As New Process()

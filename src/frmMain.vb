@@ -542,7 +542,7 @@ Public Class frmMain
         If bNoAlbumArt = True Or bSuspiciousAlbumArt Then
             frm.chkChangeAlbumArt.Checked = True
             frm.chkNewGUID.Checked = True
-            If bBuiltInBrowswer Then
+            If bBuiltInBrowser Then
                 frm.Height = 600
             Else
                 frm.Height = 240
@@ -1084,7 +1084,7 @@ Public Class frmMain
             .chkTrackNumbers.Checked = bcheckNoTrackNum
             .txtGenericFileSize.Text = iGenericValue.ToString
             .txtLocation.Text = sdefaultLocation
-            .chkUseBuiltinBrowser.Checked = bBuiltInBrowswer
+            .chkUseBuiltinBrowser.Checked = bBuiltInBrowser
             .txtIEName1.Text = strIEName1
             .txtIEName2.Text = strIEName2
             .txtIEName3.Text = strIEName3
@@ -1098,7 +1098,7 @@ Public Class frmMain
         End With
         If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
             With frm
-                bBuiltInBrowswer = .chkUseBuiltinBrowser.Checked
+                bBuiltInBrowser = .chkUseBuiltinBrowser.Checked
                 bcheckWrongAlbumLocation = .chkCorrectLocation.Checked
                 bCheckWrongAlbumArtist = .chkFalseAlbumArtist.Checked
                 bCheckSuspiciousAlbumArt = .chkGenericAlbumArt.Checked

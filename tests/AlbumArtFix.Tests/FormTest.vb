@@ -18,7 +18,7 @@ Public MustInherit Class FormTest
         Next
         ' A control touched from a thread other than its own throws, so such a fault shows.
         Control.CheckForIllegalCrossThreadCalls = True
-        bBuiltInBrowswer = True
+        bBuiltInBrowser = True
         sdefaultLocation = Target
         bCheckWrongAlbumArtist = True
         bCheckNoAlbumArtist = True
