@@ -26,7 +26,7 @@ Friend Module Main
     Public currentAlbumID As String
     Public bCheckWrongAlbumArtist As Boolean
     Public bCheckNoAlbumArtist As Boolean
-    Public bCheckCheckNoAlbumArt As Boolean
+    Public bCheckNoAlbumArt As Boolean
     Public bCheckSuspiciousAlbumArt As Boolean
     Public bcheckNoTrackNum As Boolean
     Public bCheckFalseTrackNum As Boolean
@@ -76,7 +76,7 @@ Friend Module Main
         ' side leaves the old stored value unread and falls back to the default.
         bCheckWrongAlbumArtist = CBool(GetSetting("AlbumArtFix", "Settings", "CheckWrongAlbumArtist", CStr(True)))
         bCheckNoAlbumArtist = CBool(GetSetting("AlbumArtFix", "Settings", "CheckNoAlbumArtist", CStr(True)))
-        bCheckCheckNoAlbumArt = CBool(GetSetting("AlbumArtFix", "Settings", "CheckCheckNoAlbumArt", CStr(True)))
+        bCheckNoAlbumArt = CBool(GetSetting("AlbumArtFix", "Settings", "CheckCheckNoAlbumArt", CStr(True)))
         bCheckSuspiciousAlbumArt = CBool(GetSetting("AlbumArtFix", "Settings", "CheckSuspiciousAlbumArt", CStr(True)))
         bcheckNoTrackNum = CBool(GetSetting("AlbumArtFix", "Settings", "CheckNoTrackNum", CStr(True)))
         bCheckFalseTrackNum = CBool(GetSetting("AlbumArtFix", "Settings", "CheckFalseTrackNum", CStr(True)))
@@ -110,7 +110,7 @@ Friend Module Main
 
         SaveSetting("AlbumArtFix", "Settings", "CheckWrongAlbumArtist", CStr(bCheckWrongAlbumArtist))
         SaveSetting("AlbumArtFix", "Settings", "CheckNoAlbumArtist", CStr(bCheckNoAlbumArtist))
-        SaveSetting("AlbumArtFix", "Settings", "CheckCheckNoAlbumArt", CStr(bCheckCheckNoAlbumArt))
+        SaveSetting("AlbumArtFix", "Settings", "CheckCheckNoAlbumArt", CStr(bCheckNoAlbumArt))
         SaveSetting("AlbumArtFix", "Settings", "CheckSuspiciousAlbumArt", CStr(bCheckSuspiciousAlbumArt))
         SaveSetting("AlbumArtFix", "Settings", "CheckNoTrackNum", CStr(bcheckNoTrackNum))
         SaveSetting("AlbumArtFix", "Settings", "CheckFalseTrackNum", CStr(bCheckFalseTrackNum))

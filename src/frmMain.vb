@@ -358,7 +358,7 @@ Public Class frmMain
 
             If bNoAlbumArt Then
                 lblProblems.Text &= "This album contains no Album Art." & vbCrLf
-                If bCheckCheckNoAlbumArt Then
+                If bCheckNoAlbumArt Then
                     bCheck = True
                 End If
             End If
@@ -1079,7 +1079,7 @@ Public Class frmMain
             .chkCorrectLocation.Checked = bcheckWrongAlbumLocation
             .chkFalseAlbumArtist.Checked = bCheckWrongAlbumArtist
             .chkGenericAlbumArt.Checked = bCheckSuspiciousAlbumArt
-            .chkMissingAlbumArt.Checked = bCheckCheckNoAlbumArt
+            .chkMissingAlbumArt.Checked = bCheckNoAlbumArt
             .chkMissingAlbumArtist.Checked = bCheckNoAlbumArtist
             .chkTrackNumbers.Checked = bcheckNoTrackNum
             .txtGenericFileSize.Text = iGenericValue.ToString
@@ -1102,7 +1102,7 @@ Public Class frmMain
                 bcheckWrongAlbumLocation = .chkCorrectLocation.Checked
                 bCheckWrongAlbumArtist = .chkFalseAlbumArtist.Checked
                 bCheckSuspiciousAlbumArt = .chkGenericAlbumArt.Checked
-                bCheckCheckNoAlbumArt = .chkMissingAlbumArt.Checked
+                bCheckNoAlbumArt = .chkMissingAlbumArt.Checked
                 bCheckNoAlbumArtist = .chkMissingAlbumArtist.Checked
                 ' One Options checkbox controls both the missing and the non-sequential track
                 ' number checks.

@@ -22,7 +22,7 @@ Public MustInherit Class FormTest
         sdefaultLocation = Target
         bCheckWrongAlbumArtist = True
         bCheckNoAlbumArtist = True
-        bCheckCheckNoAlbumArt = True
+        bCheckNoAlbumArt = True
         bCheckSuspiciousAlbumArt = True
         bcheckNoTrackNum = True
         bCheckFalseTrackNum = True
