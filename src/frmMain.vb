@@ -43,9 +43,9 @@ Public Class frmMain
         lblProblems.Text = "Click 'Check Albums' to find problematic album entries."
         lblProblems.ForeColor = Color.Green
 
-        AddHandler tShowMessage.Elapsed, AddressOf RefreshInfo
+        AddHandler tRefreshInfo.Elapsed, AddressOf RefreshInfo
         ' The re-read after a fix runs on this form's thread, where its controls may be touched.
-        tShowMessage.SynchronizingObject = Me
+        tRefreshInfo.SynchronizingObject = Me
         Try
             WMP.currentPlaylist.clear()
             WMP.currentPlaylist = WMP.mediaCollection.getByAttribute("AlbumID", currentAlbumID)
@@ -54,7 +54,7 @@ Public Class frmMain
         End Try
     End Sub
 
-    Dim tShowMessage As New System.Timers.Timer(500)
+    Dim tRefreshInfo As New System.Timers.Timer(500)
     Sub ToolTipFill()
         Dim sTT As String
         sTT = "No Album Art" & vbCrLf
@@ -729,7 +729,7 @@ Public Class frmMain
             AcceptButton = btnNext
             ' This starts a one-shot re-read: RefreshInfo disables the timer before reloading the
             ' album 500 ms later.
-            tShowMessage.Enabled = True
+            tRefreshInfo.Enabled = True
         End If
         ' A dialog shown modally is not disposed when it closes; left to the finalizer, Mono
         ' crashes laying out its owner at exit.
@@ -760,7 +760,7 @@ Public Class frmMain
         Return sPath
     End Function
     Private Sub RefreshInfo(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs)
-        tShowMessage.Enabled = False
+        tRefreshInfo.Enabled = False
         FindTracks(currentAlbum)
         Try
             WMP.currentPlaylist.clear()
