@@ -157,9 +157,9 @@ Public Class frmMain
                 ' Items with an empty AlbumID are not listed. IDs with no matching media are
                 ' listed as the raw ID.
                 If Not sAlbumID = "" Then
-                    Dim x As WMPLib.IWMPPlaylist = MC.getByAttribute("AlbumID", sAlbumID)
-                    If x.count > 0 Then
-                        cmbAlbums.Items.Add(x.Item(0).getItemInfo("Album") & " (" & x.Item(0).getItemInfo("WM/AlbumArtist") & ")")
+                    Dim pl As WMPLib.IWMPPlaylist = MC.getByAttribute("AlbumID", sAlbumID)
+                    If pl.count > 0 Then
+                        cmbAlbums.Items.Add(pl.Item(0).getItemInfo("Album") & " (" & pl.Item(0).getItemInfo("WM/AlbumArtist") & ")")
                     Else
                         cmbAlbums.Items.Add(sAlbumID)
                     End If
